@@ -1,0 +1,26 @@
+Imports System.Data.OleDb
+Public Class registrera
+    Inherits System.Web.UI.Page
+
+    Protected Sub reg_Click(ByVal sender As Object, ByVal e As EventArgs) Handles reg.Click
+        Dim connString As String = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=|DataDirectory|ake.mdb"
+        Dim cmdText As [String] = ""
+        Dim sqlNoOfMatch As Integer = 0
+
+        Using sqlConn As New OleDbConnection(connString)
+            Using sqlComm As New OleDbCommand(cmdText, sqlConn)
+                sqlComm.Parameters.AddWithValue("", UserName.Text)
+                sqlComm.Parameters.AddWithValue("", Password.Text)
+                sqlConn.Open()
+                sqlNoOfMatch = DirectCast(sqlComm.ExecuteScalar(), Integer)
+            End Using
+        End Using
+        If sqlNoOfMatch > 0 Then
+            Response.Write("REGGAD!!")
+        Else
+            Literal2.Text = "Felaktiga reguppgifter"
+        End If
+
+    End Sub
+
+End Class
