@@ -1,0 +1,1 @@
+CREATE TABLE Kund (user TEXT, pass TEXT);
