@@ -15,7 +15,7 @@ Public Class _Default
         Using sqlConn As New OleDbConnection(connString)
             Using sqlComm As New OleDbCommand(cmdText, sqlConn)
                 sqlComm.Parameters.AddWithValue("", UserName.Text)
-                sqlComm.Parameters.AddWithValue("", Password.Text)
+                sqlComm.Parameters.AddWithValue("", Passwords.Hash(UserName.Text, Password.Text))
                 sqlConn.Open()
                 sqlNoOfMatch = DirectCast(sqlComm.ExecuteScalar(), Integer)
             End Using

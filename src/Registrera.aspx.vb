@@ -10,7 +10,7 @@ Public Class registrera
         Using sqlConn As New OleDbConnection(connString)
             Using sqlComm As New OleDbCommand(cmdText, sqlConn)
                 sqlComm.Parameters.AddWithValue("", UserName.Text)
-                sqlComm.Parameters.AddWithValue("", Password.Text)
+                sqlComm.Parameters.AddWithValue("", Passwords.Hash(UserName.Text, Password.Text))
                 sqlConn.Open()
                 sqlNoOfMatch = sqlComm.ExecuteNonQuery()
             End Using

@@ -17,6 +17,10 @@ Public Class PagesTests
     <Fact>
     Public Sub RegisteringANewUserShowsReggad()
         Assert.Contains("REGGAD!!", Submit("Registrera.aspx", "reg", "hemligt").Content.ReadAsStringAsync().Result)
+        ' Kund keeps the password's hash, never the password as typed.
+        Dim db As String = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "../../../../src/App_Data/ake.mdb"))
+        Dim sqlite As Process = Process.Start(New ProcessStartInfo("sqlite3", {db, "SELECT user || ' ' || pass FROM Kund"}) With {.RedirectStandardOutput = True})
+        Assert.DoesNotContain(User & " hemligt", sqlite.StandardOutput.ReadToEnd())
     End Sub
 
     <Fact>
