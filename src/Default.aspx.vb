@@ -9,7 +9,7 @@ Public Class _Default
 
     Protected Sub Login_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Login.Click
         Dim connString As String = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=|DataDirectory|ake.mdb"
-        Dim cmdText As [String] = "Select Count(*) From Kund Where user = ? And pass = ?"
+        Dim cmdText As String = "Select Count(*) From Kund Where user = ? And pass = ?"
         Dim sqlNoOfMatch As Integer = 0
 
         Using sqlConn As New OleDbConnection(connString)

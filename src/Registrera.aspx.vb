@@ -4,7 +4,7 @@ Public Class registrera
 
     Protected Sub reg_Click(ByVal sender As Object, ByVal e As EventArgs) Handles reg.Click
         Dim connString As String = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=|DataDirectory|ake.mdb"
-        Dim cmdText As [String] = "Insert Into Kund (user, pass) Values (?, ?)"
+        Dim cmdText As String = "Insert Into Kund (user, pass) Values (?, ?)"
         Dim sqlNoOfMatch As Integer = 0
 
         Using sqlConn As New OleDbConnection(connString)
