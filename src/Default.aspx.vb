@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Public Class _Default
     Inherits System.Web.UI.Page
