@@ -5,17 +5,17 @@ Public Class registrera
     Protected Sub reg_Click(ByVal sender As Object, ByVal e As EventArgs) Handles reg.Click
         Dim connString As String = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=|DataDirectory|ake.mdb"
         Dim cmdText As String = "Insert Into Kund (user, pass) Values (?, ?)"
-        Dim sqlNoOfMatch As Integer = 0
+        Dim sqlNoOfRows As Integer = 0
 
         Using sqlConn As New OleDbConnection(connString)
             Using sqlComm As New OleDbCommand(cmdText, sqlConn)
                 sqlComm.Parameters.AddWithValue("", UserName.Text)
                 sqlComm.Parameters.AddWithValue("", Passwords.Hash(UserName.Text, Password.Text))
                 sqlConn.Open()
-                sqlNoOfMatch = sqlComm.ExecuteNonQuery()
+                sqlNoOfRows = sqlComm.ExecuteNonQuery()
             End Using
         End Using
-        If sqlNoOfMatch > 0 Then
+        If sqlNoOfRows > 0 Then
             Response.Write("REGGAD!!")
         Else
             Literal2.Text = "Felaktiga reguppgifter"
